@@ -54,7 +54,7 @@ Module SaveLoadSettings2
     End Function
 
     Private Function getAppPath() As String
-        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
+        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
     End Function
 
 End Module

@@ -18,7 +18,7 @@ Partial Class frmBigInputBox
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmBigInputBox))
         Me.panel1 = New System.Windows.Forms.Panel
-        Me.btSIP = New PPC_GC_Tools.Controls.ButtonEx
+        Me.btSIP = New Controls.ButtonEx
         Me.lbInfo = New System.Windows.Forms.Label
         Me.tbBigInputBox = New System.Windows.Forms.TextBox
         Me.cmCutCopyPaste = New System.Windows.Forms.ContextMenu
@@ -32,7 +32,7 @@ Partial Class frmBigInputBox
         Me.MenuItem7 = New System.Windows.Forms.MenuItem
         Me.miCopyWithRemoved = New System.Windows.Forms.MenuItem
         Me.miPasteWithRemoved = New System.Windows.Forms.MenuItem
-        Me.button1 = New PPC_GC_Tools.Controls.ButtonEx
+        Me.button1 = New Controls.ButtonEx
         Me.Caption = New System.Windows.Forms.Label
         Me.InputPanel1 = New Microsoft.WindowsCE.Forms.InputPanel
         Me.panel1.SuspendLayout()

@@ -10,10 +10,10 @@ Partial Class frmGetDate
     'Hinweis: Die folgende Prozedur ist für den Windows Form Designer erforderlich.
     'Das Bearbeiten ist mit dem Windows Form Designer möglich.  
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
-    Private WithEvents button1 As Global.PPC_GC_Tools.Controls.ButtonEx
+    Private WithEvents button1 As Controls.ButtonEx
     Private Caption As System.Windows.Forms.Label
     Friend WithEvents lbInfo As System.Windows.Forms.Label
-    Private WithEvents btSIP As Global.PPC_GC_Tools.Controls.ButtonEx
+    Private WithEvents btSIP As Controls.ButtonEx
     Friend WithEvents InputPanel1 As Microsoft.WindowsCE.Forms.InputPanel
     Friend WithEvents dtpDate As System.Windows.Forms.DateTimePicker
     Private panel1 As System.Windows.Forms.Panel
@@ -22,9 +22,9 @@ Partial Class frmGetDate
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmGetDate))
         Me.panel1 = New System.Windows.Forms.Panel
         Me.dtpDate = New System.Windows.Forms.DateTimePicker
-        Me.btSIP = New PPC_GC_Tools.Controls.ButtonEx
+        Me.btSIP = New Controls.ButtonEx
         Me.lbInfo = New System.Windows.Forms.Label
-        Me.button1 = New PPC_GC_Tools.Controls.ButtonEx
+        Me.button1 = New Controls.ButtonEx
         Me.Caption = New System.Windows.Forms.Label
         Me.InputPanel1 = New Microsoft.WindowsCE.Forms.InputPanel
         Me.panel1.SuspendLayout()

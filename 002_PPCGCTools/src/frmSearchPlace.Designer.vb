@@ -27,10 +27,10 @@ Partial Class frmSearchPlace
         Me.tbSearchPlace = New System.Windows.Forms.TextBox
         Me.pnlBackground = New System.Windows.Forms.Panel
         Me.pnlDatagrid = New System.Windows.Forms.Panel
-        Me.dgSearchPlace = New PPC_GC_Tools.Controls.DataGridEx
+        Me.dgSearchPlace = New Controls.DataGridEx
         Me.pnlSearch = New System.Windows.Forms.Panel
         Me.lbInfo = New System.Windows.Forms.Label
-        Me.btSearchPlace = New PPC_GC_Tools.Controls.ButtonEx
+        Me.btSearchPlace = New Controls.ButtonEx
         Me.pnlBackground.SuspendLayout()
         Me.pnlDatagrid.SuspendLayout()
         CType(Me.dgSearchPlace, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -118,12 +118,12 @@ Partial Class frmSearchPlace
 
     End Sub
     Friend WithEvents tbSearchPlace As System.Windows.Forms.TextBox
-    Friend WithEvents btSearchPlace As PPC_GC_Tools.Controls.ButtonEx
+    Friend WithEvents btSearchPlace As Controls.ButtonEx
     Friend WithEvents pnlBackground As System.Windows.Forms.Panel
     Friend WithEvents pnlSearch As System.Windows.Forms.Panel
     Friend WithEvents lbInfo As System.Windows.Forms.Label
     Friend WithEvents miSelect As System.Windows.Forms.MenuItem
     Friend WithEvents miCancel As System.Windows.Forms.MenuItem
     Friend WithEvents pnlDatagrid As System.Windows.Forms.Panel
-    Friend WithEvents dgSearchPlace As PPC_GC_Tools.Controls.DataGridEx
+    Friend WithEvents dgSearchPlace As Controls.DataGridEx
 End Class

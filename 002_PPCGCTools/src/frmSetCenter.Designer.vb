@@ -11,15 +11,15 @@ Partial Class frmSetCenter
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSetCenter))
         Me.panel1 = New System.Windows.Forms.Panel
-        Me.cbCenterEW = New PPC_GC_Tools.Controls.ButtonNSEW
-        Me.cbCenterNS = New PPC_GC_Tools.Controls.ButtonNSEW
-        Me.btSIP = New PPC_GC_Tools.Controls.ButtonEx
-        Me.btCancel = New PPC_GC_Tools.Controls.ButtonEx
-        Me.btOK = New PPC_GC_Tools.Controls.ButtonEx
+        Me.cbCenterEW = New Controls.ButtonNSEW
+        Me.cbCenterNS = New Controls.ButtonNSEW
+        Me.btSIP = New Controls.ButtonEx
+        Me.btCancel = New Controls.ButtonEx
+        Me.btOK = New Controls.ButtonEx
         Me.cbCountries = New System.Windows.Forms.ComboBox
         Me.rbPlace = New System.Windows.Forms.RadioButton
-        Me.tbMinDecEW = New PPC_GC_Tools.Controls.MaskedBox
-        Me.tbMinDecNS = New PPC_GC_Tools.Controls.MaskedBox
+        Me.tbMinDecEW = New Controls.MaskedBox
+        Me.tbMinDecNS = New Controls.MaskedBox
         Me.rbCoordinates = New System.Windows.Forms.RadioButton
         Me.rbSelectedCache = New System.Windows.Forms.RadioButton
         Me.Caption = New System.Windows.Forms.Label
@@ -133,15 +133,15 @@ Partial Class frmSetCenter
     Private Caption As System.Windows.Forms.Label
     Friend WithEvents rbCoordinates As System.Windows.Forms.RadioButton
     Friend WithEvents rbSelectedCache As System.Windows.Forms.RadioButton
-    Friend WithEvents tbMinDecEW As PPC_GC_Tools.Controls.MaskedBox
-    Friend WithEvents tbMinDecNS As PPC_GC_Tools.Controls.MaskedBox
+    Friend WithEvents tbMinDecEW As Controls.MaskedBox
+    Friend WithEvents tbMinDecNS As Controls.MaskedBox
     Private panel1 As System.Windows.Forms.Panel
     Friend WithEvents cbCountries As System.Windows.Forms.ComboBox
     Friend WithEvents rbPlace As System.Windows.Forms.RadioButton
-    Friend WithEvents btCancel As PPC_GC_Tools.Controls.ButtonEx
-    Friend WithEvents btOK As PPC_GC_Tools.Controls.ButtonEx
-    Private WithEvents btSIP As PPC_GC_Tools.Controls.ButtonEx
+    Friend WithEvents btCancel As Controls.ButtonEx
+    Friend WithEvents btOK As Controls.ButtonEx
+    Private WithEvents btSIP As Controls.ButtonEx
     Friend WithEvents InputPanel1 As Microsoft.WindowsCE.Forms.InputPanel
-    Friend WithEvents cbCenterEW As PPC_GC_Tools.Controls.ButtonNSEW
-    Friend WithEvents cbCenterNS As PPC_GC_Tools.Controls.ButtonNSEW
+    Friend WithEvents cbCenterEW As Controls.ButtonNSEW
+    Friend WithEvents cbCenterNS As Controls.ButtonNSEW
 End Class

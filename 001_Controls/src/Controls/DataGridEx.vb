@@ -118,7 +118,7 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
 
             ' path of the exe folder
             Dim NativePath As String
-            NativePath = System.Reflection.Assembly.GetExecutingAssembly().GetName().CodeBase
+            NativePath = System.Reflection.Assembly.GetExecutingAssembly().Location
             NativePath = System.IO.Path.GetDirectoryName(NativePath)
             Dim Ico_Suffix As String = ""
             Dim Ico As Bitmap

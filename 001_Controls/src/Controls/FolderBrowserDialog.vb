@@ -24,11 +24,17 @@ Namespace Controls
 
         End Function
 
-        Public Overloads Sub Reset()
+        Public Overrides Sub Reset()
 
             m_dialog.Reset()
 
         End Sub
+
+        Protected Overrides Function RunDialog(ByVal hwndOwner As IntPtr) As Boolean
+
+            Return m_dialog.ShowDialog() = System.Windows.Forms.DialogResult.OK
+
+        End Function
 
         Public Property SelectedPath() As String
             Get
