@@ -150,13 +150,21 @@ Public Class TreeList
             ReDim Preserve startfolder(cnt)
             ' Mid drops the leading "\" and caps at 255 chars, e.g. "\Windows" becomes "Windows".
             ' Index 0 is never used.
-            startfolder(cnt) = Mid(direct, 2, 255)
+            startfolder(cnt) = Mid(DevicePath(direct), 2, 255)
         Next direct
 
         maxx = cnt
 
     End Sub
 #End Region
+    ''' <summary>
+    ''' The host's separators as the device writes them: "\tmp/probe" and "\/etc" become
+    ''' "\tmp\probe" and "\etc".
+    ''' </summary>
+    Private Function DevicePath(ByVal hostPath As String) As String
+        Return Replace(Replace(hostPath, "/", "\"), "\\", "\")
+    End Function
+
 #Region "Treeview-Klick leitet auf neues Treeview um"
     Private Sub TreeView1_AfterSelect(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
         targetDirectory = "\" + Trim(Mid(e.Node.FullPath, Len(Geraet) + 2, 255))
@@ -186,6 +194,7 @@ Public Class TreeList
         Zaehler = 0
 
         For Each a In files
+            a = DevicePath(a)
 
             Zaehler = Zaehler + 1
             Dim subitem1 As New ListViewItem

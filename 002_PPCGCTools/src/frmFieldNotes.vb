@@ -128,7 +128,7 @@ Public Class frmFieldNotes
             mytable.GridColumnStyles.Add(color1col)
 
             Dim dateCol As New System.Windows.Forms.DataGridTextBoxColumn
-            dateCol.MappingName = "LogDate"
+            dateCol.MappingName = "Date"
             dateCol.Width = 1
             mytable.GridColumnStyles.Add(dateCol)
 

@@ -59,15 +59,18 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
     Private mY As Integer = 0
     Protected Overrides Sub OnMouseMove(ByVal mea As System.Windows.Forms.MouseEventArgs)
 
-        If FingerScroll = True And VisibleRowCount > 0 Then
+        ' On the device a move comes only while the stylus is down; here also while the pointer
+        ' hovers, so only moves with a button down scroll.
+        If FingerScroll = True And VisibleRowCount > 0 And mea.Button <> MouseButtons.None Then
 
             Dim VS As VScrollBar
-            ' The scroll bars are private DataGrid fields read by reflection; if a field name is
-            ' absent, GetField returns Nothing and GetValue throws.
-            VS = CType(Me.GetType().GetField("m_sbVert", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.GetField).GetValue(Me), VScrollBar)
+            ' The scroll bars are private DataGrid fields read by reflection: m_sbVert and
+            ' m_sbHorz on the device, vert_scrollbar and horiz_scrollbar under Mono.
+            Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.GetField
+            VS = CType(If(GetType(DataGrid).GetField("m_sbVert", flags), GetType(DataGrid).GetField("vert_scrollbar", flags)).GetValue(Me), VScrollBar)
 
             Dim HS As HScrollBar
-            HS = CType(Me.GetType().GetField("m_sbHorz", BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.GetField).GetValue(Me), HScrollBar)
+            HS = CType(If(GetType(DataGrid).GetField("m_sbHorz", flags), GetType(DataGrid).GetField("horiz_scrollbar", flags)).GetValue(Me), HScrollBar)
 
             Dim myd, mxd As Integer
             mxd = mea.X - mX
@@ -77,17 +80,17 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
             ' e.g. 100 px at a factor of 2. mX resets only after a step, so smaller moves add up
             ' until the threshold.
             If mxd > 50 * VGAFactor() Then
-                HS.Value -= HS.Maximum / 5
+                HS.Value = Math.Max(HS.Minimum, HS.Value - CInt(HS.Maximum / 5))
                 mX = mea.X
             ElseIf mxd < -50 * VGAFactor() Then
-                HS.Value += HS.Maximum / 5
+                HS.Value = Math.Min(HS.Maximum, HS.Value + CInt(HS.Maximum / 5))
                 mX = mea.X
             End If
 
             ' Vertical scrolling moves one row per 5 px on every move, e.g. a 25 px drag down
             ' lowers Value by 5. The quotient rounds to Integer and mY resets each time, so 1 or 2
-            ' px moves scroll nothing.
-            VS.Value -= myd / 5
+            ' px moves scroll nothing. A drag past the first or last row stops there.
+            VS.Value = Math.Max(VS.Minimum, Math.Min(VS.Maximum, VS.Value - CInt(myd / 5)))
 
             mY = mea.Y
         End If

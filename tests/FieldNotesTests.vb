@@ -1,0 +1,126 @@
+Imports PPC_GC_Tools
+
+''' <summary>
+''' The field notes form on the user's field notes file, which each test sets aside and puts back.
+''' </summary>
+Public Class FieldNotesTests
+    Implements IDisposable
+
+    Private ReadOnly visits As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "geocache_visits.txt")
+    Private ReadOnly kept As String = visits & ".kept"
+
+    Public Sub New()
+        If IO.File.Exists(kept) Then IO.File.Delete(kept)
+        If IO.File.Exists(visits) Then IO.File.Move(visits, kept)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If IO.File.Exists(visits) Then IO.File.Delete(visits)
+        If IO.File.Exists(kept) Then IO.File.Move(kept, visits)
+    End Sub
+
+    Private Function Rows(ByVal fn As frmFieldNotes) As DataTable
+        Return CType(CType(fn.dgFieldNotes.DataSource, BindingSource).DataSource, DataTable)
+    End Function
+
+    Private Function Saved() As DataTable
+        Dim csv As New CSVData
+        csv.LoadCSV(visits, False)
+        Return csv.CSVDataSet.Tables(0)
+    End Function
+
+    <Fact>
+    Public Sub AddChangeDeleteAreSavedAndCopiedOnClose()
+        Dim copyFolder As String = NewFolder()
+        Setting("FNCopy", copyFolder)
+        Dim fn As New frmFieldNotes
+        fn.Show()
+        Assert.Equal(0, Rows(fn).Rows.Count)
+
+        fn.tbGCCode.Text = "gc12345"
+        fn.cboLogType.SelectedIndex = 0
+        fn.tbLog.Text = "Nice, dry"
+        Click(fn.btSave)
+        fn.tbGCCode.Text = "GC222"
+        fn.cboLogType.SelectedIndex = 1
+        fn.tbLog.Text = "gone"
+        Click(fn.btSave)
+
+        ' Choosing a row puts it back into the boxes.
+        fn.dgFieldNotes.CurrentCell = New DataGridCell(0, 0)
+        Assert.Equal("GC12345", fn.tbGCCode.Text)
+        Assert.Equal("Found it", fn.cboLogType.SelectedItem)
+        Assert.Equal("Nice dry", fn.tbLog.Text)
+
+        Click(fn.dgFieldNotes)
+        fn.tbLog.Text = "changed"
+        Click(fn.btSave)
+        fn.dgFieldNotes.CurrentCell = New DataGridCell(0, 0)
+        Assert.Equal("GC222", fn.tbGCCode.Text)
+        Assert.Equal("Didn't find it", fn.cboLogType.SelectedItem)
+        WhenShown("MessageBox", Sub(box) AnswerMessageBox(box, DialogResult.Yes))
+        Click(fn.btDelete)
+        fn.Close()
+
+        Dim table As DataTable = Saved()
+        Assert.Equal(1, table.Rows.Count)
+        Assert.Equal("GC12345", table.Rows(0)(0))
+        Assert.Equal("Found it", table.Rows(0)(2))
+        Assert.Equal("changed", table.Rows(0)(3))
+        Assert.Equal(IO.File.ReadAllText(visits), IO.File.ReadAllText(Path.Combine(copyFolder, "geocache_visits.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub StatisticsCountLogsAndTheAverageTimeBetweenFinds()
+        IO.File.WriteAllText(visits, "GC1,2024-05-01T10:00Z,Found it,a" & vbCrLf & "GC2,2024-05-01T12:00Z,Didn't find it,b" & vbCrLf & "GC3,2024-05-01T20:00Z,Found it,c" & vbCrLf)
+        Dim fn As New frmFieldNotes
+        fn.Show()
+        Dim shown As String = ""
+        WhenShown("MessageBox", Sub(box) shown = AnswerMessageBox(box, DialogResult.OK))
+        fn.miStatistics.PerformClick()
+        fn.Close()
+
+        Assert.Contains("Logs: 3", shown)
+        Assert.Contains("Finds: 2", shown)
+        Assert.Contains("Didn't find: 1", shown)
+        Assert.Contains("Average time between finds: 300 minutes", shown)
+    End Sub
+
+    <Fact>
+    Public Sub FieldNotesForADateComeFromTheDatabase()
+        Setting("Database", NewDatabase(Path.Combine(NewFolder(), "caches.cdb"),
+            "INSERT INTO CachesAll (Code, Name, Found, DNF, FoundByMeDate, DNFDate) VALUES ('GC111', 'a', 1, 0, '2024-05-01', NULL), ('GC222', 'b', 0, 1, NULL, '2024-05-01'), ('GC333', 'c', 1, 0, '2024-05-02', NULL)",
+            "INSERT INTO CacheMemo VALUES ('GC111', 'hint$~Thanks, for the cache')"))
+        Dim fn As New frmFieldNotes
+        fn.Show()
+        WhenShown("frmGetDate", Sub(f)
+                                    CType(f, frmGetDate).dtpDate.Value = New Date(2024, 5, 1)
+                                    f.Close()
+                                End Sub)
+        fn.miCreateFNForDate.PerformClick()
+        Dim table As DataTable = Rows(fn)
+        fn.Close()
+
+        Assert.Equal(2, table.Rows.Count)
+        Assert.Equal("GC111", table.Rows(0)(0))
+        Assert.Equal("2024-05-01T13:00Z", table.Rows(0)(1))
+        Assert.Equal("Found it", table.Rows(0)(2))
+        Assert.Equal("Thanks for the cache", table.Rows(0)(3))
+        Assert.Equal("Didn't find it", table.Rows(1)(2))
+    End Sub
+
+    <Fact>
+    Public Sub TheCacheNumberRunsOnInTheSettingsFile()
+        Dim counter As String = Path.Combine(Controls.Standard.getAppPath(), "settings", "CacheCount.txt")
+        If IO.File.Exists(counter) Then IO.File.Delete(counter)
+        Dim fn As New frmFieldNotes
+        fn.Show()
+        fn.tbLog.Text = ""
+        fn.miInsertCacheCount.PerformClick()
+        fn.miInsertCacheCount.PerformClick()
+        Assert.Equal("#1#2", fn.tbLog.Text)
+        Assert.Equal("3", IO.File.ReadAllText(counter))
+        fn.Close()
+    End Sub
+
+End Class
