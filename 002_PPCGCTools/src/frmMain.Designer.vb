@@ -62,6 +62,7 @@ Partial Class frmMain
         Me.lbCenter.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.lbCenter.Location = New System.Drawing.Point(0, 22)
         Me.lbCenter.Name = "lbCenter"
+        Me.lbCenter.Text = "Centre: not set"
         Me.lbCenter.Size = New System.Drawing.Size(240, 18)
         '
         'dgCaches
