@@ -1,23 +1,10 @@
 Imports PPC_GC_Tools
 
 ''' <summary>
-''' The field notes form on the user's field notes file, which each test sets aside and puts back.
+''' The field notes form.
 ''' </summary>
 Public Class FieldNotesTests
-    Implements IDisposable
-
-    Private ReadOnly visits As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "geocache_visits.txt")
-    Private ReadOnly kept As String = visits & ".kept"
-
-    Public Sub New()
-        If IO.File.Exists(kept) Then IO.File.Delete(kept)
-        If IO.File.Exists(visits) Then IO.File.Move(visits, kept)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        If IO.File.Exists(visits) Then IO.File.Delete(visits)
-        If IO.File.Exists(kept) Then IO.File.Move(kept, visits)
-    End Sub
+    Inherits UserFieldNotesKept
 
     Private Function Rows(ByVal fn As frmFieldNotes) As DataTable
         Return CType(CType(fn.dgFieldNotes.DataSource, BindingSource).DataSource, DataTable)

@@ -79,3 +79,25 @@ Module Helpers
     End Function
 
 End Module
+
+''' <summary>
+''' Tests that open the field notes work on the user's field notes file, which each test sets
+''' aside and puts back.
+''' </summary>
+Public MustInherit Class UserFieldNotesKept
+    Implements IDisposable
+
+    Protected ReadOnly visits As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "geocache_visits.txt")
+    Private ReadOnly kept As String = visits & ".kept"
+
+    Public Sub New()
+        If IO.File.Exists(kept) Then IO.File.Delete(kept)
+        If IO.File.Exists(visits) Then IO.File.Move(visits, kept)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If IO.File.Exists(visits) Then IO.File.Delete(visits)
+        If IO.File.Exists(kept) Then IO.File.Move(kept, visits)
+    End Sub
+
+End Class

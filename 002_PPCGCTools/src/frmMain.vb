@@ -20,8 +20,8 @@ Public Class frmMain
 
 #Region " Load "
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Filling the box loads the list through its TextChanged handler.
         tbDatabase.Text = SaveLoadSettings2.SaveLoadSettings(SaveLoadSettings2.LoadSaveTyp2.Load, "Database", "emptykey")
+        LoadCaches()
         ShowCenter()
     End Sub
 #End Region

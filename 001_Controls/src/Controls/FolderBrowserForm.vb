@@ -7,8 +7,8 @@ Namespace Controls
 Public Class FolderBrowserForm
     Inherits Form
 
-    Private WithEvents tvFolders As New TreeView
-    Private WithEvents btOK As New Button
+    Friend WithEvents tvFolders As New TreeView
+    Friend WithEvents btOK As New Button
     Private WithEvents btCancel As New Button
     Private m_selectedPath As String = ""
 
