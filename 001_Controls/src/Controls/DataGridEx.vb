@@ -146,10 +146,10 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
             Try
                 If SpecialIcon <> "" Then
                     If o.ToString = "1" Then
-                        Ico = New Bitmap(NativePath + "\icons\" + SpecialIcon + Ico_Suffix + ".bmp")
+                        Ico = New Bitmap(System.IO.Path.Combine(NativePath, "icons", SpecialIcon + Ico_Suffix + ".bmp"))
                     End If
                 Else
-                    Ico = New Bitmap(NativePath + "\icons\" + o.ToString() + Ico_Suffix + ".bmp")
+                    Ico = New Bitmap(System.IO.Path.Combine(NativePath, "icons", o.ToString() + Ico_Suffix + ".bmp"))
                 End If
             Catch ex As Exception
 
