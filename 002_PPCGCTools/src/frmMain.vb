@@ -23,6 +23,8 @@ Public Class frmMain
         tbDatabase.Text = SaveLoadSettings2.SaveLoadSettings(SaveLoadSettings2.LoadSaveTyp2.Load, "Database", "emptykey")
         LoadCaches()
         ShowCenter()
+        ' Only a path the file browser writes later is saved and reloads the list.
+        AddHandler tbDatabase.TextChanged, AddressOf tbDatabase_TextChanged
     End Sub
 #End Region
 
@@ -54,7 +56,7 @@ Public Class frmMain
         Return CType(cm.Current, DataRowView)
     End Function
 
-    Private Sub tbDatabase_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbDatabase.TextChanged
+    Private Sub tbDatabase_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         SaveLoadSettings2.SaveLoadSettings(SaveLoadSettings2.LoadSaveTyp2.Save, "Database", tbDatabase.Text)
         LoadCaches()
     End Sub
