@@ -79,20 +79,24 @@ Public Class FieldNotesTests
             "INSERT INTO CachesAll (Code, Name, Found, DNF, FoundByMeDate, DNFDate) VALUES ('GC111', 'a', 1, 0, '2024-05-01', NULL), ('GC222', 'b', 0, 1, NULL, '2024-05-01'), ('GC333', 'c', 1, 0, '2024-05-02', NULL)",
             "INSERT INTO CacheMemo VALUES ('GC111', 'hint$~Thanks, for the cache')"))
         Dim fn As New frmFieldNotes
+        Dim shown As String = Nothing
         fn.Show()
         WhenShown("frmGetDate", Sub(f)
                                     CType(f, frmGetDate).dtpDate.Value = New Date(2024, 5, 1)
+                                    shown = CType(f, frmGetDate).dtpDate.Text
                                     f.Close()
                                 End Sub)
         fn.miCreateFNForDate.PerformClick()
         Dim table As DataTable = Rows(fn)
         fn.Close()
 
+        Assert.Equal("2024-05-01", shown)
         Assert.Equal(2, table.Rows.Count)
         Assert.Equal("GC111", table.Rows(0)(0))
         Assert.Equal("2024-05-01T13:00Z", table.Rows(0)(1))
         Assert.Equal("Found it", table.Rows(0)(2))
         Assert.Equal("Thanks for the cache", table.Rows(0)(3))
+        Assert.Equal("2024-05-01T13:00Z", table.Rows(1)(1))
         Assert.Equal("Didn't find it", table.Rows(1)(2))
     End Sub
 

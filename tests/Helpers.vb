@@ -82,7 +82,7 @@ End Module
 
 ''' <summary>
 ''' Tests that open the field notes work on the user's field notes file, which each test sets
-''' aside and puts back.
+''' aside and puts back, and copy the notes on closing to a new folder of their own.
 ''' </summary>
 Public MustInherit Class UserFieldNotesKept
     Implements IDisposable
@@ -93,6 +93,7 @@ Public MustInherit Class UserFieldNotesKept
     Public Sub New()
         If IO.File.Exists(kept) Then IO.File.Delete(kept)
         If IO.File.Exists(visits) Then IO.File.Move(visits, kept)
+        Setting("FNCopy", NewFolder())
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -646,7 +646,7 @@ Public Class frmFieldNotes
                 While target.Read()
 
                     strGC = target("Code").ToString
-                    dFoundLogDateTime = DateTime.Parse(CStr(target("FoundByMeDate") & " 13:00"))
+                    dFoundLogDateTime = dFound.Date.AddHours(13)
                     ' A Found value of 1 becomes "Found it"; anything else becomes "Didn't find
                     ' it".
                     strLogType = CStr(IIf(target("Found") = 1, "Found it", "Didn't find it"))
