@@ -62,6 +62,9 @@ Public Class HostTests
     Public Sub DataGridExScrollsOnADragWithTheButtonDownAndStopsAtTheEnds()
         Dim table As New DataTable
         table.Columns.Add("Code")
+        table.Columns.Add("Name")
+        table.Columns.Add("Place")
+        table.Columns.Add("Owner")
         For i As Integer = 1 To 100
             table.Rows.Add("GC" & i)
         Next
@@ -72,19 +75,29 @@ Public Class HostTests
         Application.DoEvents()
         Dim bar As ScrollBar = CType(GetType(DataGrid).GetField("vert_scrollbar", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), ScrollBar)
 
-        Dim raise = Sub(name As String, button As MouseButtons, y As Integer)
-                        GetType(Controls.DataGridEx).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New MouseEventArgs(button, 1, 100, y, 0)})
+        Dim raise = Sub(name As String, button As MouseButtons, x As Integer, y As Integer)
+                        GetType(Controls.DataGridEx).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {New MouseEventArgs(button, 1, x, y, 0)})
                     End Sub
-        raise("OnMouseMove", MouseButtons.None, 10)
+        raise("OnMouseMove", MouseButtons.None, 100, 10)
         Assert.Equal(0, bar.Value)
 
-        raise("OnMouseDown", MouseButtons.Left, 150)
-        raise("OnMouseMove", MouseButtons.Left, 100)
+        raise("OnMouseDown", MouseButtons.Left, 100, 150)
+        raise("OnMouseMove", MouseButtons.Left, 100, 100)
         Assert.Equal(10, bar.Value)
-        raise("OnMouseMove", MouseButtons.Left, -5000)
+        raise("OnMouseMove", MouseButtons.Left, 100, -5000)
         Assert.Equal(bar.Maximum, bar.Value)
-        raise("OnMouseMove", MouseButtons.Left, 5000)
+        raise("OnMouseMove", MouseButtons.Left, 100, 5000)
         Assert.Equal(0, bar.Value)
+
+        ' Sideways, a drag past 50 px moves a fifth of the way and stops at either end.
+        Dim sideways As ScrollBar = CType(GetType(DataGrid).GetField("horiz_scrollbar", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), ScrollBar)
+        raise("OnMouseDown", MouseButtons.Left, 100, 100)
+        raise("OnMouseMove", MouseButtons.Left, 160, 100)
+        Assert.Equal(0, sideways.Value)
+        For x As Integer = 100 To -260 Step -60
+            raise("OnMouseMove", MouseButtons.Left, x, 100)
+        Next
+        Assert.Equal(sideways.Maximum, sideways.Value)
         form.Close()
     End Sub
 

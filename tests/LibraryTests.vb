@@ -63,6 +63,9 @@ Public Class LibraryTests
         ' from the exact one (52.3047, 13.5), and ErrorVector tells that.
         Assert.True(Math.Abs(c.Latitude - 52.3047) < 0.01 And Math.Abs(c.Longitude - 13.5) < 0.01, c.Latitude & " " & c.Longitude)
         Assert.True(c.ErrorVector > 0 And c.ErrorVector < 1000)
+        ' South of the equator the point lies south as well.
+        Dim south As Calculations.Coordinate = Calculations.CalculateIntersection(-52, 13, -52, 14, 135, 225)
+        Assert.True(Math.Abs(south.Latitude + 52.3047) < 0.01 And Math.Abs(south.Longitude - 13.5) < 0.01, south.Latitude & " " & south.Longitude)
 
         Dim way As Calculations.Coordinate = Calculations.CalculateIntersection(52, 13, 53, 12, DistanceAngle:=True)
         Assert.Equal(130321, way.DistanceAB, 0)

@@ -157,6 +157,7 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
 
             If Ico IsNot Nothing Then
                 g.DrawImage(Ico, CType(rf.X - 2 * VGAFactor(), Integer), CType(rf.Y - 2 * VGAFactor(), Integer))
+                Ico.Dispose()
             End If
 
         End Sub ' Paint
@@ -224,6 +225,7 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
             Else
                 Me.DrawBackground(g, bounds, rowNum, backBrush, False, ColoredBackground)
             End If
+            If Me.FormatBackground = True Then backBrush.Dispose()
 
             ' Shrinking comes after the background, so the fill covers the cell while the text
             ' sits 2 px inside.
@@ -239,6 +241,7 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
 
                     rf = New RectangleF(bounds.X, bounds.Y + 4, bounds.Width, bounds.Height)
                     g.DrawString(Me.FormatText(o), fnt, foreBrush, rf, Me.StringFormat)
+                    fnt.Dispose()
                 Else
                     g.DrawString(Me.FormatText(o), Me.gridControl.Font, foreBrush, rf, Me.StringFormat)
                 End If

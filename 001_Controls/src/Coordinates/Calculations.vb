@@ -205,7 +205,7 @@ Public Class Calculations
             ' of point C given L which is the angle for AC or BC
 
             ' First get the latitude seen from point A
-            BACRad = Math.Acos(Math.Sqrt(1 - (Math.Cos(LatitudeARad) ^ 2 * Math.Sin(BC) ^ 2 * (Math.Cos(GradZielACrad) + Math.Tan(LatitudeARad) / Math.Tan(BC)) ^ 2)))
+            BACRad = Math.Asin(Math.Cos(LatitudeARad) * Math.Sin(BC) * (Math.Cos(GradZielACrad) + Math.Tan(LatitudeARad) / Math.Tan(BC)))
             BAC = BACRad * 180 / Math.PI
             ' then get the longitude from point A
             If GradAC > 180 Then
@@ -215,7 +215,7 @@ Public Class Calculations
             End If
             LongitudeC = LongitudeCRad * 180 / Math.PI
             ' Then get the latitude seen from point B
-            ABCRad = Math.Acos(Math.Sqrt(1 - (Math.Cos(LatitudeBRad) ^ 2 * Math.Sin(AC) ^ 2 * (Math.Cos(GradZielBCrad) + Math.Tan(LatitudeBRad) / Math.Tan(AC)) ^ 2)))
+            ABCRad = Math.Asin(Math.Cos(LatitudeBRad) * Math.Sin(AC) * (Math.Cos(GradZielBCrad) + Math.Tan(LatitudeBRad) / Math.Tan(AC)))
             ABC = ABCRad * 180 / Math.PI
             ' then get the longitude from point B
             If GradBC > 180 Then

@@ -190,8 +190,8 @@ Public Class Conversions
 
         ' ComputeZone must run first, because LatLonToUtmEN reads ZoneNumber from the struct.
         ' Latitude and Longitude are read in degrees, and the same struct is filled and returned.
-        ComputeZone(Coordinates)
-        LatLonToUtmEN(Coordinates)
+        ' Outside the UTM range nothing is projected and the struct comes back as it was.
+        If ComputeZone(Coordinates) <> 99 Then LatLonToUtmEN(Coordinates)
         Return Coordinates
 
     End Function
@@ -590,7 +590,7 @@ Public Class Conversions
 
         minSecValue = MinSec
         If minSecValue > 59.9999999999999 Then
-            Return "59.9999999999999"
+            Return Replace("59.9999999999999", ".", DecimalSeperator)
         Else
             Return MinSec
         End If
