@@ -42,6 +42,11 @@ Public Class FieldNotesTests
         Click(fn.dgFieldNotes)
         fn.tbLog.Text = "changed"
         Click(fn.btSave)
+        ' After a change the next Save adds a note again.
+        fn.tbGCCode.Text = "GC333"
+        fn.tbLog.Text = "new"
+        Click(fn.btSave)
+        Assert.Equal(3, Rows(fn).Rows.Count)
         fn.dgFieldNotes.CurrentCell = New DataGridCell(0, 0)
         Assert.Equal("GC222", fn.tbGCCode.Text)
         Assert.Equal("Didn't find it", fn.cboLogType.SelectedItem)
@@ -50,10 +55,11 @@ Public Class FieldNotesTests
         fn.Close()
 
         Dim table As DataTable = Saved()
-        Assert.Equal(1, table.Rows.Count)
+        Assert.Equal(2, table.Rows.Count)
         Assert.Equal("GC12345", table.Rows(0)(0))
         Assert.Equal("Found it", table.Rows(0)(2))
         Assert.Equal("changed", table.Rows(0)(3))
+        Assert.Equal("GC333", table.Rows(1)(0))
         Assert.Equal(IO.File.ReadAllText(visits), IO.File.ReadAllText(Path.Combine(copyFolder, "geocache_visits.txt")))
     End Sub
 
@@ -70,7 +76,7 @@ Public Class FieldNotesTests
         Assert.Contains("Logs: 3", shown)
         Assert.Contains("Finds: 2", shown)
         Assert.Contains("Didn't find: 1", shown)
-        Assert.Contains("Average time between finds: 300 minutes", shown)
+        Assert.Contains("Average time between finds: 600 minutes", shown)
     End Sub
 
     <Fact>
@@ -101,7 +107,7 @@ Public Class FieldNotesTests
     End Sub
 
     <Fact>
-    Public Sub TheCacheNumberRunsOnInTheSettingsFile()
+    Public Sub TheCacheNumberRunsOnInTheSettingsFileAndTheDateGoesIn()
         Dim counter As String = Path.Combine(Controls.Standard.getAppPath(), "settings", "CacheCount.txt")
         If IO.File.Exists(counter) Then IO.File.Delete(counter)
         Dim fn As New frmFieldNotes
@@ -111,6 +117,13 @@ Public Class FieldNotesTests
         fn.miInsertCacheCount.PerformClick()
         Assert.Equal("#1#2", fn.tbLog.Text)
         Assert.Equal("3", IO.File.ReadAllText(counter))
+
+        Dim before As String = String.Format("{0:g}", Now)
+        fn.tbLog.Text = ""
+        fn.miInsertDateAndTime.PerformClick()
+        fn.miCacheCountAndDate.PerformClick()
+        Dim after As String = String.Format("{0:g}", Now)
+        Assert.Contains(fn.tbLog.Text, {before & "#3 - " & before, before & "#3 - " & after, after & "#3 - " & after})
         fn.Close()
     End Sub
 

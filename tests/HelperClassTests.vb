@@ -8,6 +8,7 @@ Public Class HelperClassTests
     <Fact>
     Public Sub HTMLViewerHistoryGoesBackAndForward()
         Dim history As New HTMLViewerHistory
+        Assert.Null(history.Site)
         history.Site = "start.html"
         history.BackOrForward = 1
         history.Site = "cache.html"

@@ -14,8 +14,8 @@ Public Class HTMLViewerHistory
             Try
                 returnvalue = history(key).ToString
             Catch ex As Exception
-                ' When the cursor has no entry, entry 0 is returned instead.
-                returnvalue = history(0).ToString
+                ' When the cursor has no entry, entry 0 is returned instead, or Nothing without one.
+                history.TryGetValue(0, returnvalue)
             End Try
             Return returnvalue
         End Get

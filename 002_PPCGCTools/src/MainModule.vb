@@ -42,8 +42,9 @@ Module MainModule
         value = ""
         Dim i As Integer = 0
         ' The buffer holds UTF-16 little-endian text: low byte first, so bytes 0x41, 0x00 become
-        ' ChrW(0 * 256 + 65) = "A". Reading stops at the first null character.
-        While (i <= numRead)
+        ' ChrW(0 * 256 + 65) = "A". Reading stops at the first null character or at the end of
+        ' the bytes read.
+        While (i * 2 + 1 < Math.Min(numRead, keyBytes.Length))
             If keyBytes(i * 2 + 1) = 0 And keyBytes(i * 2) = 0 Then Exit While
             value = value & ChrW(keyBytes(i * 2 + 1) * 256 + keyBytes(i * 2))
             i = i + 1

@@ -28,6 +28,7 @@ Module SaveLoadSettings2
                 XMLSr.Close()
             Catch
                 ' A missing or unreadable file makes Load return Nothing.
+                If XMLSr IsNot Nothing Then XMLSr.Close()
                 Exit Function
             End Try
         End If

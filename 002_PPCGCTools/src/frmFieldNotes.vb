@@ -60,6 +60,7 @@ Public Class frmFieldNotes
     ''' stored under "FNCopy". A failed copy is ignored, and the local file is still written.
     ''' </summary>
     Private Sub frmFieldNotes_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        If dataSet Is Nothing Then Exit Sub
         dataSet.Tables(0).AcceptChanges()
         bindingSource.EndEdit()
         myCSV.CSVDataSet = dataSet
@@ -179,6 +180,12 @@ Public Class frmFieldNotes
             tbGCCode.Focus()
 
         Catch ex As Exception
+            ' A notes file that could not be copied or loaded leaves no data: that is told, and
+            ' the form closes.
+            If dataSet Is Nothing Then
+                MessageBox.Show(ex.Message, My.Resources.Strings.strError, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+                Me.Close()
+            End If
         End Try
     End Sub
 
@@ -302,10 +309,12 @@ Public Class frmFieldNotes
         Try
             ' An edit is an append followed by removal of the clicked row, so the changed entry
             ' always ends up at the bottom of the list. With EditRow at -1 the new row is simply
-            ' kept.
+            ' kept. After an edit the next Save adds again.
             If EditRow <> -1 Then
                 dataSet.Tables(0).Rows.RemoveAt(EditRow)
                 bindingSource.EndEdit()
+                EditRow = -1
+                btSave.Text = My.Resources.Strings.strSave2
             End If
         Catch ex As Exception
         End Try
@@ -566,8 +575,9 @@ Public Class frmFieldNotes
 
                 iAverageSpan = DateDiff(DateInterval.Minute, dFirstFound, dLastFound)
                 ' The total minutes between the first and last find are divided by the number of
-                ' finds and rounded. For example, 600 minutes over 4 finds gives 150.
-                iAverageSpanNew = iAverageSpan / iAnzahlFound
+                ' intervals between the finds and rounded. For example, 600 minutes over 4 finds
+                ' (3 intervals) gives 200.
+                iAverageSpanNew = iAverageSpan / (iAnzahlFound - 1)
 
                 sText = vbCrLf + My.Resources.Strings.strFirstFound + vbCrLf + dFirstFound.ToString + vbCrLf
                 sText = sText + My.Resources.Strings.strLastFound + vbCrLf + dLastFound.ToString + vbCrLf
@@ -748,6 +758,8 @@ Public Class frmFieldNotes
 
         Catch ex As Exception
             Return ""
+        Finally
+            If cnExplorer IsNot Nothing Then cnExplorer.Close()
         End Try
     End Function
 
@@ -756,7 +768,7 @@ Public Class frmFieldNotes
 #Region " Insert date and time stamp "
 
     Private Sub miInsertDateAndTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miInsertDateAndTime.Click
-        tbLog.Text = tbLog.Text + Format("{0:g}", Now.ToString)
+        tbLog.Text = tbLog.Text + String.Format("{0:g}", Now)
     End Sub
 
     Private Sub miInsertCacheCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miInsertCacheCount.Click
@@ -785,8 +797,9 @@ Public Class frmFieldNotes
         If File.Exists(Global.Controls.Standard.getAppPath() + "\settings\CacheCount.txt") = True Then
             Try
                 Dim travereader As StreamReader = New StreamReader(Global.Controls.Standard.getAppPath() + "\settings\CacheCount.txt")
-                Dim iCounter As Integer = CInt(travereader.ReadToEnd())
+                Dim strCounter As String = travereader.ReadToEnd()
                 travereader.Close()
+                Dim iCounter As Integer = CInt(strCounter)
                 SetCacheCount(iCounter + 1)
                 Return iCounter.ToString()
             Catch ex As Exception
@@ -800,7 +813,7 @@ Public Class frmFieldNotes
     End Function
 
     Private Sub miCacheCountAndDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miCacheCountAndDate.Click
-        tbLog.Text = tbLog.Text + "#" + GetCacheCount() + " - " + Format("{0:g}", Now.ToString)
+        tbLog.Text = tbLog.Text + "#" + GetCacheCount() + " - " + String.Format("{0:g}", Now)
     End Sub
 
 #End Region

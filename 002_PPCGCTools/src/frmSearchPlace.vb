@@ -87,18 +87,20 @@ Public Class frmSearchPlace
         sqlAll.Parameters.AddWithValue("@search", "%" & tbSearchPlace.Text & "%")
 
         'read the table
-        sqlCon.Open()
-        Dim sqlReader As Data.SQLite.SQLiteDataReader = sqlAll.ExecuteReader
-        ' Load reads the whole result into the table, so the grid keeps its rows after the
-        ' connection closes below.
-        datSearch.Load(sqlReader)
+        Try
+            sqlCon.Open()
+            Dim sqlReader As Data.SQLite.SQLiteDataReader = sqlAll.ExecuteReader
+            ' Load reads the whole result into the table, so the grid keeps its rows after the
+            ' connection closes below.
+            datSearch.Load(sqlReader)
 
-        'load datagrid
-        dgSearchPlace.DataSource = datSearch
-
-        'close database
-        sqlCon.Close()
-        Cursor.Current = Cursors.Default
+            'load datagrid
+            dgSearchPlace.DataSource = datSearch
+        Finally
+            'close database
+            sqlCon.Close()
+            Cursor.Current = Cursors.Default
+        End Try
 
     End Sub
 
