@@ -106,22 +106,22 @@ Public Class Calculations
     Public Shared Function CalculateIntersection(ByVal LatitudeA As Double, ByVal LongitudeA As Double, ByVal LatitudeB As Double, ByVal LongitudeB As Double, Optional ByVal GradAC As Double = 0, Optional ByVal GradBC As Double = 0, Optional ByVal DistanceAngle As Boolean = False) As Coordinate
         Dim ACAngle As Double ' Angle at point A in °
         Dim BCAngle As Double ' Angle at point B in °
-        Dim CAngle As Double ' Angle at point A in rad
+        Dim ACAngleRad As Double ' Angle at point A in rad
         Dim BCAngleRad As Double ' Angle at point B in rad
         Dim BAngleRad As Double ' Bearing from A to B in rad
         Dim ACBAngleRad As Double ' Angle at point C in rad
         Dim ACBAngle As Double ' Angle at point C in °
-        Dim BACRad As Double ' Angle  in rad
-        Dim BAC As Double ' Angle  in °
-        Dim ABCRad As Double ' Angle  in rad
-        Dim ABC As Double ' Angle  in °
+        Dim LatitudeCRad As Double ' Intersection Latitude seen from A in rad
+        Dim LatitudeC As Double ' Intersection Latitude seen from A
+        Dim LatitudeCBRad As Double ' Intersection Latitude seen from B in rad
+        Dim LatitudeCB As Double ' Intersection Latitude seen from B
         Dim BAngle As Double ' Bearing from A to B in °
         Dim ABRad As Double ' Distance AB in rad
         Dim AB As Double ' Distance AB in m
-        Dim AC As Double ' Distance in rad
-        Dim BC As Double ' Distance in rad
-        Dim ACMinDec As Double ' Distance in m
-        Dim BCMinDec As Double ' Distance in m
+        Dim BCRad As Double ' Distance BC in rad
+        Dim ACRad As Double ' Distance AC in rad
+        Dim BC As Double ' Distance BC in m
+        Dim AC As Double ' Distance AC in m
         Dim LongitudeCRad As Double
         Dim LongitudeC As Double ' Intersection Longitude seen from A
         Dim LongitudeCB As Double ' Intersection Longitude seen from B
@@ -146,9 +146,6 @@ Public Class Calculations
         ' m. For example, ABRad = π / 10800 gives about 1855 m.
         AB = ABRad * 1000 * 1.8553248465545595 * 180 * 60 / Math.PI
         ' bearing from point A to point B
-        If Math.Sin(LongitudeBRad - LongitudeARad) > 0 Then
-            BAngleRad = Math.Acos((Math.Sin(LatitudeBRad) - Math.Sin(LatitudeARad) * Math.Cos(ABRad)) / (Math.Cos(LatitudeARad) * Math.Sin(ABRad)))
-        End If
         ' Acos only yields 0 to π. When B lies west of A the bearing is mirrored to 2π minus that
         ' angle, so due north comes out as 360°, not 0. If A and B coincide, ABRad is 0 and the
         ' division gives NaN.
@@ -174,7 +171,7 @@ Public Class Calculations
                     ACAngle = BAngle - GradAC
                 End If
             End If
-            CAngle = ACAngle / 180 * Math.PI
+            ACAngleRad = ACAngle / 180 * Math.PI
             ' angle at point B between BA and BC
             If GradBC > (BAngle + 180) Mod 360 Then
                 If GradBC - (BAngle + 180) Mod 360 > 180 Then
@@ -192,36 +189,36 @@ Public Class Calculations
             BCAngleRad = BCAngle / 180 * Math.PI
 
             ' Angle at point C of triangle ACB
-            ACBAngleRad = Math.Acos(-Math.Cos(CAngle) * Math.Cos(BCAngleRad) + Math.Sin(CAngle) * Math.Sin(BCAngleRad) * Math.Cos(ABRad))
+            ACBAngleRad = Math.Acos(-Math.Cos(ACAngleRad) * Math.Cos(BCAngleRad) + Math.Sin(ACAngleRad) * Math.Sin(BCAngleRad) * Math.Cos(ABRad))
             ACBAngle = ACBAngleRad * 180 / Math.PI
 
             ' calculate the side distances of the triangle
-            BC = Math.Asin(Math.Sin(ABRad) * Math.Sin(BCAngleRad) / Math.Sin(ACBAngleRad))
-            BCMinDec = BC * 1000 * 1.8553248465545595 * 180 * 60 / Math.PI
-            AC = Math.Asin(Math.Sin(ABRad) * Math.Sin(CAngle) / Math.Sin(ACBAngleRad))
-            ACMinDec = AC * 1000 * 1.8553248465545595 * 180 * 60 / Math.PI
+            ACRad = Math.Asin(Math.Sin(ABRad) * Math.Sin(BCAngleRad) / Math.Sin(ACBAngleRad))
+            AC = ACRad * 1000 * 1.8553248465545595 * 180 * 60 / Math.PI
+            BCRad = Math.Asin(Math.Sin(ABRad) * Math.Sin(ACAngleRad) / Math.Sin(ACBAngleRad))
+            BC = BCRad * 1000 * 1.8553248465545595 * 180 * 60 / Math.PI
 
             ' Conduct cross triangle calculation to get latitude and longitude
             ' of point C given L which is the angle for AC or BC
 
             ' First get the latitude seen from point A
-            BACRad = Math.Asin(Math.Cos(LatitudeARad) * Math.Sin(BC) * (Math.Cos(GradZielACrad) + Math.Tan(LatitudeARad) / Math.Tan(BC)))
-            BAC = BACRad * 180 / Math.PI
+            LatitudeCRad = Math.Asin(Math.Cos(LatitudeARad) * Math.Sin(ACRad) * (Math.Cos(GradZielACrad) + Math.Tan(LatitudeARad) / Math.Tan(ACRad)))
+            LatitudeC = LatitudeCRad * 180 / Math.PI
             ' then get the longitude from point A
             If GradAC > 180 Then
-                LongitudeCRad = LongitudeARad - Math.Acos((Math.Cos(BC) - Math.Sin(LatitudeARad) * Math.Sin(BACRad)) / Math.Cos(LatitudeARad) / Math.Cos(BACRad))
+                LongitudeCRad = LongitudeARad - Math.Acos((Math.Cos(ACRad) - Math.Sin(LatitudeARad) * Math.Sin(LatitudeCRad)) / Math.Cos(LatitudeARad) / Math.Cos(LatitudeCRad))
             Else
-                LongitudeCRad = LongitudeARad + Math.Acos((Math.Cos(BC) - Math.Sin(LatitudeARad) * Math.Sin(BACRad)) / Math.Cos(LatitudeARad) / Math.Cos(BACRad))
+                LongitudeCRad = LongitudeARad + Math.Acos((Math.Cos(ACRad) - Math.Sin(LatitudeARad) * Math.Sin(LatitudeCRad)) / Math.Cos(LatitudeARad) / Math.Cos(LatitudeCRad))
             End If
             LongitudeC = LongitudeCRad * 180 / Math.PI
             ' Then get the latitude seen from point B
-            ABCRad = Math.Asin(Math.Cos(LatitudeBRad) * Math.Sin(AC) * (Math.Cos(GradZielBCrad) + Math.Tan(LatitudeBRad) / Math.Tan(AC)))
-            ABC = ABCRad * 180 / Math.PI
+            LatitudeCBRad = Math.Asin(Math.Cos(LatitudeBRad) * Math.Sin(BCRad) * (Math.Cos(GradZielBCrad) + Math.Tan(LatitudeBRad) / Math.Tan(BCRad)))
+            LatitudeCB = LatitudeCBRad * 180 / Math.PI
             ' then get the longitude from point B
             If GradBC > 180 Then
-                LongitudeCRad = LongitudeBRad - Math.Acos((Math.Cos(AC) - Math.Sin(LatitudeBRad) * Math.Sin(ABCRad)) / Math.Cos(LatitudeBRad) / Math.Cos(ABCRad))
+                LongitudeCRad = LongitudeBRad - Math.Acos((Math.Cos(BCRad) - Math.Sin(LatitudeBRad) * Math.Sin(LatitudeCBRad)) / Math.Cos(LatitudeBRad) / Math.Cos(LatitudeCBRad))
             Else
-                LongitudeCRad = LongitudeBRad + Math.Acos((Math.Cos(AC) - Math.Sin(LatitudeBRad) * Math.Sin(ABCRad)) / Math.Cos(LatitudeBRad) / Math.Cos(ABCRad))
+                LongitudeCRad = LongitudeBRad + Math.Acos((Math.Cos(BCRad) - Math.Sin(LatitudeBRad) * Math.Sin(LatitudeCBRad)) / Math.Cos(LatitudeBRad) / Math.Cos(LatitudeCBRad))
             End If
             LongitudeCB = LongitudeCRad * 180 / Math.PI
 
@@ -231,7 +228,7 @@ Public Class Calculations
                 ' This call measures the gap between the estimate from A and the estimate from B.
                 ' DistanceAngle True skips the triangle and the recursion, so the nesting is one
                 ' level deep.
-                aaError = CalculateIntersection(BAC, LongitudeC, ABC, LongitudeCB, 0, 0, True)
+                aaError = CalculateIntersection(LatitudeC, LongitudeC, LatitudeCB, LongitudeCB, 0, 0, True)
 
                 ' Get the error vector distance
                 ErrorVectorTemp = aaError.DistanceAB
@@ -240,10 +237,10 @@ Public Class Calculations
         ' The position comes from the A solution only. In DistanceAngle mode only DistanceAB and
         ' GradAB are filled, and the other fields stay 0.
         If DistanceAngle = False Then
-            CalculateIntersection.Latitude = BAC   'Latitude in ° Dezimal
+            CalculateIntersection.Latitude = LatitudeC   'Latitude in ° Dezimal
             CalculateIntersection.Longitude = LongitudeC ', Longitude ° Dezimal
-            CalculateIntersection.DistanceAC = BCMinDec 'Distance AC in m
-            CalculateIntersection.DistanceBC = ACMinDec 'Distance BC in m
+            CalculateIntersection.DistanceAC = AC 'Distance AC in m
+            CalculateIntersection.DistanceBC = BC 'Distance BC in m
             CalculateIntersection.ErrorVector = Math.Round(ErrorVectorTemp, 10) 'ErrorVector in m
         ElseIf DistanceAngle = True Then
             CalculateIntersection.DistanceAB = AB 'Distance AB in m
