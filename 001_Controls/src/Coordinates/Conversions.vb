@@ -11,24 +11,24 @@ Public Class Conversions
         'Remove "'"
         MinDec = Replace(MinDec, "'", "")
         'Take string before "°"
-        Dim Min As Integer = Integer.Parse(Left(MinDec, InStr(MinDec, "°") - 1))
+        Dim degrees As Integer = Integer.Parse(Left(MinDec, InStr(MinDec, "°") - 1))
         'Limit the degrees to the maximum of the axis
-        Min = CheckMaxGrad(Min, NSEW)
+        degrees = CheckMaxGrad(degrees, NSEW)
 
         'Take the minutes after the "°"
-        Dim Sec As Double = Double.Parse(Replace(Mid(MinDec, InStr(MinDec, "°") + 2), ".", DecimalSeperator))
+        Dim minutes As Double = Double.Parse(Replace(Mid(MinDec, InStr(MinDec, "°") + 2), ".", DecimalSeperator))
 
         'Limit the minutes to less than 60
-        Sec = CheckMaxMinSec(Sec)
+        minutes = CheckMaxMinSec(minutes)
         ' convert the minutes into fractions of a degree
-        Sec /= 60
+        minutes /= 60
 
         'Format by axis
         If NSEW = 1 Then
             ' Output always uses "." whatever the culture, matching what the parsers expect.
-            Return Replace(Format(Min + Sec, "00.00000") & "°", DecimalSeperator, ".")
+            Return Replace(Format(degrees + minutes, "00.00000") & "°", DecimalSeperator, ".")
         ElseIf NSEW = 2 Then
-            Return Replace(Format(Min + Sec, "000.00000") & "°", DecimalSeperator, ".")
+            Return Replace(Format(degrees + minutes, "000.00000") & "°", DecimalSeperator, ".")
         End If
         'Error, return empty string
         Return ""
@@ -44,7 +44,7 @@ Public Class Conversions
         'define ALL variables
         Dim degmin As Integer
         Dim sec As Double
-        Dim tempsec As Double
+        Dim minutes As Double
         Dim gmsave As String = ""
         'Remove "'"
         MinDec = Replace(MinDec, "'", "")
@@ -56,18 +56,18 @@ Public Class Conversions
         degmin = CheckMaxGrad(degmin, NSEW)
 
         'Take the minutes after the "°"
-        tempsec = Double.Parse(Replace(Mid(MinDec, InStr(MinDec, "°") + 2), ".", DecimalSeperator))
+        minutes = Double.Parse(Replace(Mid(MinDec, InStr(MinDec, "°") + 2), ".", DecimalSeperator))
         'Keep the fraction of the minutes
-        sec = tempsec - Int(tempsec)
-        ' extract the int part of the tempsec
+        sec = minutes - Int(minutes)
+        ' extract the int part of the minutes
         Try
-            tempsec = Int(tempsec)
+            minutes = Int(minutes)
         Catch Ex As Exception
             ' no min part error, so set it to zero
-            tempsec = 0
+            minutes = 0
         End Try
-        ' check if tempsec is OK
-        tempsec = CheckMaxMinSec(tempsec)
+        ' check if minutes are OK
+        minutes = CheckMaxMinSec(minutes)
         ' convert the fraction of a minute into seconds
         Try
             sec = sec * 60
@@ -85,7 +85,7 @@ Public Class Conversions
             gmsave = Format(degmin, "000")
         End If
         strdegree = gmsave
-        strminutes = Format(tempsec, "00")
+        strminutes = Format(minutes, "00")
         Dim strsec As String = Format(sec, "00.000")
         'Build string ready for sending out minutes and seconds
         Dim fstring As String = strdegree & "° " & strminutes & "' " & strsec & Chr(34)
@@ -138,18 +138,18 @@ Public Class Conversions
         'Define all variables
         Dim tempmin As Double
         Dim temp As String
-        Dim pf As Integer
-        Dim sec As Integer
+        Dim degrees As Integer
+        Dim minutes As Integer
         Dim ptemp As Double
         Dim tempgmsave As String = ""
         'Take string before "°"
-        pf = Integer.Parse(Left(DMS, InStr(DMS, "°") - 1))
+        degrees = Integer.Parse(Left(DMS, InStr(DMS, "°") - 1))
 
         'Limit the degrees to the maximum of the axis
-        pf = CheckMaxGrad(pf, NSEW)
+        degrees = CheckMaxGrad(degrees, NSEW)
 
         'Compute the minute value between "°" and any single quote sign
-        sec = Mid(DMS, InStr(DMS, "°") + 1, InStr(DMS, "'") - InStr(DMS, "°") - 1)
+        minutes = Mid(DMS, InStr(DMS, "°") + 1, InStr(DMS, "'") - InStr(DMS, "°") - 1)
 
         'Get seconds and convert into thousandths of a minute
         ptemp = Mid(Replace(DMS, ".", DecimalSeperator), InStr(DMS, "'") + 1, InStr(DMS, Chr(34)) - InStr(DMS, "'") - 1)
@@ -159,14 +159,14 @@ Public Class Conversions
             ptemp = 0
         End Try
 
-        tempmin = sec + CInt(ptemp.ToString) / 1000
+        tempmin = minutes + CInt(ptemp.ToString) / 1000
         temp = Replace(Format(tempmin, "00.000"), DecimalSeperator, ".")
 
         'Format by axis
         If NSEW = 1 Then
-            tempgmsave = Format(pf, "00")
+            tempgmsave = Format(degrees, "00")
         ElseIf NSEW = 2 Then
-            tempgmsave = Format(pf, "000")
+            tempgmsave = Format(degrees, "000")
         End If
         'Build string and send out
         Dim fstring As String = tempgmsave & "° " & temp & "'"
