@@ -103,7 +103,7 @@ Public Class ButtonEx
     ''' <summary>
     ''' The position is restored only when each MouseDown is followed by a MouseUp.
     ''' </summary>
-    Protected Sub OnMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
+    Protected Sub ButtonEx_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseDown
 
         '' " OK, pushed in so move controls up/left by 2 pixels
         Me.Top += 2
@@ -115,7 +115,7 @@ Public Class ButtonEx
     End Sub
 
 
-    Protected Sub OnMouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
+    Protected Sub ButtonEx_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseUp
         '' " OK, not so pushed in any more, so move controls back down/right by
         '' " 2 pixels = move controls down by 2 more
         Me.Top -= 2

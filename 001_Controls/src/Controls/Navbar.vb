@@ -9,36 +9,35 @@ Public Class NavBar
     Public Event ActionButtonClick As EventHandler
 
     Protected Sub picturebox_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim sourceButton As New PictureBox
-        sourceButton = sender
+        Dim sourceButton As PictureBox = CType(sender, PictureBox)
 
         ' All action rows share one spot, so BringToFront decides which row shows. Buttons without
         ' a row of their own raise pnlEmpty to cover the previous row.
         If sourceButton.Name = "pbCaches" Then
-			pnlCachesActions.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlCachesActions.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlCachesActions.BringToFront()
         ElseIf sourceButton.Name = "pbNotepad" Then
-			pnlNotepadActions.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlNotepadActions.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlNotepadActions.BringToFront()
         ElseIf sourceButton.Name = "pbTransform" Then
-			pnlTransformActions.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlTransformActions.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlTransformActions.BringToFront()
         ElseIf sourceButton.Name = "pbHTMLViewer" Then
             ShowHTMLViewerMenu()
         ElseIf sourceButton.Name = "pbCounter" Then
-			pnlEmpty.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlEmpty.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlEmpty.BringToFront()
         ElseIf sourceButton.Name = "pbCoordinates" Then
-			pnlEmpty.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlEmpty.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlEmpty.BringToFront()
         ElseIf sourceButton.Name = "pbDecrypt" Then
-			pnlEmpty.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlEmpty.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlEmpty.BringToFront()
         ElseIf sourceButton.Name = "pbCalculate" Then
-			pnlEmpty.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlEmpty.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlEmpty.BringToFront()
         ElseIf sourceButton.Name = "pbSettings" Then
-			pnlEmpty.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+			pnlEmpty.Top = pnlNav.Top + pnlNav.Height - 1
 			pnlEmpty.BringToFront()
         End If
         ' Every square button is forwarded, including ones matched by no branch above, such as
@@ -48,7 +47,7 @@ Public Class NavBar
     End Sub
 
     Sub ShowHTMLViewerMenu()
-        pnlHTMLViewerActions.Top = CInt(pnlNav.Top & (pnlNav.Height - 1))
+        pnlHTMLViewerActions.Top = pnlNav.Top + pnlNav.Height - 1
         pnlHTMLViewerActions.BringToFront()
     End Sub
 
@@ -167,7 +166,7 @@ Public Class NavBar
     ''' The width always follows the screen width, and the arrow image is reselected to match the
     ''' bar state.
     ''' </summary>
-    Private Sub UserControl1_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+    Private Sub NavBar_Resize(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
         Dim NewSize As Integer = Screen.PrimaryScreen.Bounds.Width
         Me.Width = NewSize
         pbShowNavBar.Width = NewSize
