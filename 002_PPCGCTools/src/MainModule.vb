@@ -33,12 +33,10 @@ Module MainModule
         Dim keyBytes(255) As Byte
         Dim key As Integer
         Dim value As String
-        Dim result As Integer
-        Dim res As Integer
         Dim numRead As Integer = 256
-        res = RegOpenKeyEx(hkey, nkey, 0, 0, key)
+        RegOpenKeyEx(hkey, nkey, 0, 0, key)
         Dim type As Integer
-        res = RegQueryValueEx(key, subkey, 0, type, keyBytes(0), numRead)
+        RegQueryValueEx(key, subkey, 0, type, keyBytes(0), numRead)
         value = ""
         Dim i As Integer = 0
         ' The buffer holds UTF-16 little-endian text: low byte first, so bytes 0x41, 0x00 become
@@ -50,7 +48,7 @@ Module MainModule
             i = i + 1
         End While
         GetRegKeyX = value
-        result = RegCloseKey(key)
+        RegCloseKey(key)
     End Function
 
     Public Function fileLen(ByVal Dateiname As String) As String
@@ -101,11 +99,10 @@ Module MainModule
 
     End Function
     Public Function dropVerz(pfad)
-        Dim tmp = pfad
-        If Not (Mid((CStr(tmp)), Len(tmp)) = "\") Then
-            Return tmp & "\"
+        If Not (Mid(CStr(pfad), Len(pfad)) = "\") Then
+            Return pfad & "\"
         Else
-            Return tmp
+            Return pfad
         End If
     End Function
 

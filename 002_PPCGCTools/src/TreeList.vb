@@ -31,7 +31,7 @@ Public Class TreeList
     Public lastdir As String
 
 #Region "Initialisierungen"
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TreeList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' ListView1 fills to the form bottom; the keyboard handler subtracts 80 from this same
         ' formula.
