@@ -54,7 +54,7 @@ Public Class TreeList
         End If
         ' Geraet labels the root row and is compared with the tapped text in
         ' ListView1_SelectedIndexChanged.
-        Geraet = X & Trim(GetRegKeyX(-2147483646, "\Ident", "Name"))
+        Geraet = X & Trim(GetRegKeyX(HKEY_LOCAL_MACHINE, "\Ident", "Name"))
         targetDirectory = "\"
 
         LoadTree()

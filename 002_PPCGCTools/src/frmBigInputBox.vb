@@ -46,13 +46,13 @@ Public Class frmBigInputBox
 
     Dim Xdif As Integer
     Dim Ydif As Integer
-    Private Sub Form2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub frmBigInputBox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         Xdif = e.X
         Ydif = e.Y
 
     End Sub
 
-    Private Sub Form2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub frmBigInputBox_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         ' The form moves only on release, by the distance between the press and release points.
         ' Pressed at (20,5) and released at (70,15), it moves 50 right and 10 down.
         Me.Location = New Point(Me.Location.X + e.X - Xdif, Me.Location.Y + e.Y - Ydif)

@@ -72,18 +72,18 @@ Public Class frmCorrectedCoordinates
         Removed = 3
     End Enum
 
-    Private Sub frmSetCenter_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmCorrectedCoordinates_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Offsets are in 96 DPI units, so (10, 30) becomes (20, 60) on higher-DPI screens.
         Me.Location = New Point(10 * VGAFactor, 30 * VGAFactor)
 
     End Sub
 
-    Private Sub Form2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub frmCorrectedCoordinates_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Xdif = e.X
         Ydif = e.Y
     End Sub
 
-    Private Sub Form2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub frmCorrectedCoordinates_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         ' Moves the form only on release, by the pointer shift since MouseDown; pressing at X=20
         ' and releasing at X=50 moves it 30 pixels right.
         Me.Location = New Point(Me.Location.X + e.X - Xdif, Me.Location.Y + e.Y - Ydif)

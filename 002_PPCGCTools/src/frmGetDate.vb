@@ -34,7 +34,7 @@ Public Class frmGetDate
 #End Region
 
 #Region " VGA "
-    Private Sub frmBigInputBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGetDate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' At factor 2 the form is placed at (20, 60).
         Me.Location = New Point(10 * VGAFactor(), 30 * VGAFactor())
     End Sub
@@ -55,12 +55,12 @@ Public Class frmGetDate
     Private Xdif As Integer
     Private Ydif As Integer
 
-    Private Sub Form2_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub frmGetDate_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         Xdif = e.X
         Ydif = e.Y
     End Sub
 
-    Private Sub Form2_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+    Private Sub frmGetDate_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         ' The form moves by the pointer offset between press and release, only on release. Only
         ' presses on the form's own surface, not on its child controls, reach these handlers.
         Me.Location = New Point(Me.Location.X + e.X - Xdif, Me.Location.Y + e.Y - Ydif)

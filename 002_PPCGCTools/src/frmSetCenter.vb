@@ -137,11 +137,11 @@ End Enum
 #Region "Window-Move"
     Private Xdif As Integer
     Private Ydif As Integer
-    Private Sub Form2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+    Private Sub frmSetCenter_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         Xdif = e.X
         Ydif = e.Y
     End Sub
-    Private Sub Form2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
+    Private Sub frmSetCenter_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseUp
         ' The form moves only on MouseUp, by the pointer's travel since MouseDown: down at (20, 5)
         ' and up at (50, 15) shifts it 30 right and 10 down.
         Location = New Point(Location.X + e.X - Xdif, Location.Y + e.Y - Ydif)
