@@ -78,7 +78,7 @@ Public Class frmFieldNotes
 #Region " frmFieldNotes_Load "
     Private Sub frmFieldNotes_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim bauesufmarsch As Boolean = False
+        Dim bFromTemplate As Boolean = False
 
         Try
             myCSV = New CSVData
@@ -88,7 +88,7 @@ Public Class frmFieldNotes
             If File.Exists(myDocuments() & "\geocache_visits.txt") = True Then
                 myCSV.LoadCSV(myDocuments() & "\geocache_visits.txt", False)
             Else
-                bauesufmarsch = True
+                bFromTemplate = True
                 File.Copy(Global.Controls.Standard.getAppPath() & "\geocache_visits.txt", myDocuments() & "\geocache_visits.txt")
                 myCSV.LoadCSV(myDocuments() & "\geocache_visits.txt", False)
             End If
@@ -120,13 +120,13 @@ Public Class frmFieldNotes
             mytable.MappingName = "CSVData"
 
             'create the first text box column.
-            Dim color1col As New System.Windows.Forms.DataGridTextBoxColumn
-            color1col.MappingName = "GCCode"
-            color1col.HeaderText = "GC Code"
+            Dim codeCol As New System.Windows.Forms.DataGridTextBoxColumn
+            codeCol.MappingName = "GCCode"
+            codeCol.HeaderText = "GC Code"
             ' Widths are given for 96 dpi and doubled on higher-resolution screens, so 60 becomes
             ' 120.
-            color1col.Width = 60 * VGAFactor()
-            mytable.GridColumnStyles.Add(color1col)
+            codeCol.Width = 60 * VGAFactor()
+            mytable.GridColumnStyles.Add(codeCol)
 
             Dim dateCol As New System.Windows.Forms.DataGridTextBoxColumn
             dateCol.MappingName = "Date"
@@ -139,11 +139,11 @@ Public Class frmFieldNotes
             typeCol.Width = 60 * VGAFactor()
             mytable.GridColumnStyles.Add(typeCol)
 
-            Dim ssTypeCol As New System.Windows.Forms.DataGridTextBoxColumn
-            ssTypeCol.MappingName = "Log"
-            ssTypeCol.HeaderText = "Log"
-            ssTypeCol.Width = 70 * VGAFactor()
-            mytable.GridColumnStyles.Add(ssTypeCol)
+            Dim logCol As New System.Windows.Forms.DataGridTextBoxColumn
+            logCol.MappingName = "Log"
+            logCol.HeaderText = "Log"
+            logCol.Width = 70 * VGAFactor()
+            mytable.GridColumnStyles.Add(logCol)
 
             'add the new DataGridTableStyle instance to the DataGridTable collection.
             dgFieldNotes.TableStyles.Add(mytable)
@@ -153,7 +153,7 @@ Public Class frmFieldNotes
 
             ' Only when the file was just copied from the template in the application folder is
             ' its first row removed. A failure here is ignored.
-            If bauesufmarsch = True Then
+            If bFromTemplate = True Then
                 Try
                     dataSet.Tables(0).Rows.RemoveAt(0)
                     bindingSource.EndEdit()
@@ -623,7 +623,7 @@ Public Class frmFieldNotes
         Dim strGC As String
         Dim dFound As DateTime
         Dim cnExplorer As New SQLiteConnection
-        Dim iRow As DataRow
+        Dim newRow As DataRow
         Dim dFoundLogDateTime As DateTime
         Dim cmExplorer As New SQLiteCommand
         Dim target As SQLiteDataReader
@@ -662,20 +662,20 @@ Public Class frmFieldNotes
                     strLogType = CStr(IIf(target("Found") = 1, "Found it", "Didn't find it"))
                     strLogText = GetLogText(target("Code"))
 
-                    iRow = dataSet.Tables(0).NewRow()
+                    newRow = dataSet.Tables(0).NewRow()
 
                     If strLogText = "" Then strLogText = " "
                     strLogText = Replace(strLogText, vbCrLf, " ")
                     strLogText = Replace(strLogText, ",", "")
 
-                    iRow(0) = strGC
+                    newRow(0) = strGC
                     ' The database holds only a day, so every generated note gets 13:00 on that
                     ' day. It is written in the same pattern as a manually saved note.
-                    iRow(1) = String.Format("{0:yyyy-MM-ddTHH:mmZ}", dFoundLogDateTime)
-                    iRow(2) = strLogType
-                    iRow(3) = strLogText
+                    newRow(1) = String.Format("{0:yyyy-MM-ddTHH:mmZ}", dFoundLogDateTime)
+                    newRow(2) = strLogType
+                    newRow(3) = strLogText
 
-                    dataSet.Tables(0).Rows.Add(iRow)
+                    dataSet.Tables(0).Rows.Add(newRow)
 
                     Application.DoEvents()
 
@@ -796,9 +796,9 @@ Public Class frmFieldNotes
     Private Function GetCacheCount() As String
         If File.Exists(Global.Controls.Standard.getAppPath() + "\settings\CacheCount.txt") = True Then
             Try
-                Dim travereader As StreamReader = New StreamReader(Global.Controls.Standard.getAppPath() + "\settings\CacheCount.txt")
-                Dim strCounter As String = travereader.ReadToEnd()
-                travereader.Close()
+                Dim counterReader As StreamReader = New StreamReader(Global.Controls.Standard.getAppPath() + "\settings\CacheCount.txt")
+                Dim strCounter As String = counterReader.ReadToEnd()
+                counterReader.Close()
                 Dim iCounter As Integer = CInt(strCounter)
                 SetCacheCount(iCounter + 1)
                 Return iCounter.ToString()
@@ -822,20 +822,20 @@ Public Class frmFieldNotes
 
     Private Sub miSetCacheCount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miSetCacheCount.Click
         ' The prompt text is reused as the title, with its colon removed.
-        Dim iCacheCount As String = InputBox(My.Resources.Strings.strEnterNextNumber, Replace(My.Resources.Strings.strEnterNextNumber, ":", ""))
-        iCacheCount = iCacheCount.Trim
+        Dim strCacheCount As String = InputBox(My.Resources.Strings.strEnterNextNumber, Replace(My.Resources.Strings.strEnterNextNumber, ":", ""))
+        strCacheCount = strCacheCount.Trim
 
-        If IsNumeric(iCacheCount) = False Then
+        If IsNumeric(strCacheCount) = False Then
             MessageBox.Show(My.Resources.Strings.strInvalidInput, My.Resources.Strings.strError, MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
             Exit Sub
         End If
 
         ' A negative entry is made positive, so -5 stores 5.
-        If CDbl(iCacheCount) < 0 Then iCacheCount = (CDbl(iCacheCount) * -1).ToString
+        If CDbl(strCacheCount) < 0 Then strCacheCount = (CDbl(strCacheCount) * -1).ToString
 
         ' CInt rounds a decimal entry to the nearest whole number, with halves going to the even
         ' one: 12.5 stores 12.
-        SetCacheCount(CInt(iCacheCount))
+        SetCacheCount(CInt(strCacheCount))
 
     End Sub
 #End Region
