@@ -55,7 +55,7 @@ Module SaveLoadSettings2
     End Function
 
     Private Function getAppPath() As String
-        Return System.IO.Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.Location)
+        Return Global.Controls.Standard.getAppPath()
     End Function
 
 End Module

@@ -120,9 +120,7 @@ Public Class DataGridEx : Inherits DataGrid : Implements ISupportInitialize
         ByVal backBrush As System.Drawing.Brush, ByVal foreBrush As System.Drawing.Brush, ByVal alignToRight As Boolean)
 
             ' path of the exe folder
-            Dim NativePath As String
-            NativePath = System.Reflection.Assembly.GetExecutingAssembly().Location
-            NativePath = System.IO.Path.GetDirectoryName(NativePath)
+            Dim NativePath As String = getAppPath()
             Dim Ico_Suffix As String = ""
             Dim Ico As Bitmap
             ' Bounds shrink by 2 px here; DrawBackground grows them back so the fill still covers
