@@ -117,6 +117,11 @@ Public Class FieldNotesTests
         fn.miInsertCacheCount.PerformClick()
         Assert.Equal("#1#2", fn.tbLog.Text)
         Assert.Equal("3", IO.File.ReadAllText(counter))
+        Clipboard.Clear()
+        fn.ActiveControl = fn.tbLog
+        fn.tbLog.Select(4, 0)
+        fn.miPaste.PerformClick()
+        Assert.Equal("#1#2", fn.tbLog.Text)
 
         Dim before As String = String.Format("{0:g}", Now)
         fn.tbLog.Text = ""

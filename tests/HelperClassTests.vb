@@ -67,6 +67,9 @@ Public Class HelperClassTests
         box.tbBigInputBox.SelectionStart = 0
         box.miPasteWithRemoved.PerformClick()
         Assert.Equal("35x3.5", box.TextBoxText)
+        Clipboard.Clear()
+        box.miPaste.PerformClick()
+        Assert.Equal("35x3.5", box.TextBoxText)
         box.Close()
     End Sub
 

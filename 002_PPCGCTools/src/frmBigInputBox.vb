@@ -113,7 +113,7 @@ Public Class frmBigInputBox
         Dim CS As Short = Me.tbBigInputBox.SelectionStart()
         Dim Temp As String
         Dim strText As String = Me.tbBigInputBox.Text()
-        If (Clipboard.GetDataObject().GetData(DataFormats.Text)) Is Nothing = False Then
+        If Clipboard.GetDataObject() Is Nothing = False AndAlso (Clipboard.GetDataObject().GetData(DataFormats.Text)) Is Nothing = False Then
             Dim CB As String = Clipboard.GetDataObject().GetData(DataFormats.Text).ToString()
 
             If Typ = CPTyp.Interchanged Then

@@ -447,13 +447,13 @@ Public Class frmFieldNotes
             ' caret position as it stands after the deletion.
             position = ActiveTextboxName.SelectionStart
             currenttext = ActiveTextboxName.Text
-            If Not System.Windows.Forms.Clipboard.GetDataObject.GetData(DataFormats.Text) Is Nothing Then
+            If Not System.Windows.Forms.Clipboard.GetDataObject Is Nothing AndAlso Not System.Windows.Forms.Clipboard.GetDataObject.GetData(DataFormats.Text) Is Nothing Then
                 insertioncode = System.Windows.Forms.Clipboard.GetDataObject.GetData(DataFormats.Text).ToString
                 newtext = currenttext.Insert(position, insertioncode)
                 ActiveTextboxName.Text = newtext
             End If
         ElseIf TypeOf ActiveComboboxName Is ComboBox Then
-            If Not System.Windows.Forms.Clipboard.GetDataObject.GetData(DataFormats.Text) Is Nothing Then
+            If Not System.Windows.Forms.Clipboard.GetDataObject Is Nothing AndAlso Not System.Windows.Forms.Clipboard.GetDataObject.GetData(DataFormats.Text) Is Nothing Then
                 insertioncode = System.Windows.Forms.Clipboard.GetDataObject.GetData(DataFormats.Text).ToString
                 ActiveComboboxName.Text = insertioncode
             End If
